@@ -96,6 +96,7 @@ Namespace System.Data.SqlServerCe
     Public Class SqlCeCommand
 
         Private ReadOnly m_inner As SqliteCommand
+        Private m_reader As SqliteDataReader
 
         Public Sub New(ByVal commandText As String, ByVal connection As SqlCeConnection)
             m_inner = New SqliteCommand(commandText, connection.Inner)
@@ -109,6 +110,8 @@ Namespace System.Data.SqlServerCe
                 Return m_inner.CommandText
             End Get
             Set(ByVal value As String)
+                ' The command is used again while its last reader is open; that reader is done.
+                If m_reader IsNot Nothing Then m_reader.Close()
                 m_inner.CommandText = value
             End Set
         End Property
@@ -123,7 +126,8 @@ Namespace System.Data.SqlServerCe
 
         Public Function ExecuteReader() As SqlCeDataReader
             Try
-                Return New SqlCeDataReader(m_inner.ExecuteReader())
+                m_reader = m_inner.ExecuteReader()
+                Return New SqlCeDataReader(m_reader)
             Catch ex As SqliteException
                 Throw New SqlCeException(ex.Message, ex)
             End Try
