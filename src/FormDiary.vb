@@ -90,7 +90,7 @@ Public Class FormDiary
         End If
     End Sub
 
-    Private Sub FormDiary_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub FormDiary_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus, MyBase.Activated
         SetMenuFile("Diary", MenuDiary, MenuFriends, MenuPlaces)
         TextBox1.SelectionStart = TextBox1.TextLength
         Me.TextBox1.Focus()

@@ -194,19 +194,19 @@ Partial Class FormFriends
         'btnSave
         '
         Me.btnSave.Location = New System.Drawing.Point(70, 190)
-        Me.btnSave.Size = New System.Drawing.Size(48, 20)
+        Me.btnSave.Size = New System.Drawing.Size(48, 22)
         Me.btnSave.Text = "Save"
         '
         'btnReset
         '
         Me.btnReset.Location = New System.Drawing.Point(126, 190)
-        Me.btnReset.Size = New System.Drawing.Size(48, 20)
+        Me.btnReset.Size = New System.Drawing.Size(48, 22)
         Me.btnReset.Text = "Reset"
         '
         'btnDelete
         '
         Me.btnDelete.Location = New System.Drawing.Point(182, 190)
-        Me.btnDelete.Size = New System.Drawing.Size(48, 20)
+        Me.btnDelete.Size = New System.Drawing.Size(48, 22)
         Me.btnDelete.Text = "Delete"
         '
         'Label12
@@ -245,7 +245,7 @@ Partial Class FormFriends
         '
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.Label13.Location = New System.Drawing.Point(24, 220)
-        Me.Label13.Size = New System.Drawing.Size(96, 20)
+        Me.Label13.Size = New System.Drawing.Size(112, 20)
         Me.Label13.Text = "List of Friends:"
         '
         'cbFriendIds

@@ -76,7 +76,7 @@ Partial Public Class FormFriends
         objForm.Show()
     End Sub
 
-	Private Sub FormFriends_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+	Private Sub FormFriends_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus, MyBase.Activated
         Dim x, ln As Integer, c As String, y As Boolean
 
 		If Not formFriendsLoaded Then
@@ -88,7 +88,7 @@ Partial Public Class FormFriends
 		' if friend selected in Find form, go to friend on this form
 		If FindFriend <> "" And Not boolFindFriend Then
 			FindFriend = FindFriend.Trim()
-			' Set before the search so that a GotFocus raised during it, for example when the
+			' Set before the search so that a GotFocus or Activated raised during it, for example when the
 			' message box closes, does not run the search again.
 			boolFindFriend = True
 			ln = FindFriend.Length
@@ -178,6 +178,8 @@ Partial Public Class FormFriends
 
 	Private Sub FormFriends_Close(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 		RemoveForm(Me)
+		' The next instance reads the list again.
+		formFriendsLoaded = False
 	End Sub
 
 	Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click

@@ -196,7 +196,7 @@ Partial Public Class FormMain
     ''' <summary>
     ''' Returning to this form from an opened list puts the menu back in the state it had at load.
     ''' </summary>
-    Private Sub FormMain_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.GotFocus
+    Private Sub FormMain_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.GotFocus, MyBase.Activated
 
         [Global].SetMenuFile("", MenuDiary, MenuFriends, MenuPlaces)
 

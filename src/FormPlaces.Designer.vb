@@ -64,7 +64,7 @@ Partial Public Class FormPlaces
         'btnDelete
         '
         Me.btnDelete.Location = New System.Drawing.Point(182, 190)
-        Me.btnDelete.Size = New System.Drawing.Size(48, 20)
+        Me.btnDelete.Size = New System.Drawing.Size(48, 22)
         Me.btnDelete.Text = "Delete"
         '
         'txtPlace
@@ -77,13 +77,13 @@ Partial Public Class FormPlaces
         'btnReset
         '
         Me.btnReset.Location = New System.Drawing.Point(126, 190)
-        Me.btnReset.Size = New System.Drawing.Size(48, 20)
+        Me.btnReset.Size = New System.Drawing.Size(48, 22)
         Me.btnReset.Text = "Reset"
         '
         'btnSave
         '
         Me.btnSave.Location = New System.Drawing.Point(70, 190)
-        Me.btnSave.Size = New System.Drawing.Size(48, 20)
+        Me.btnSave.Size = New System.Drawing.Size(48, 22)
         Me.btnSave.Text = "Save"
         '
         'Label9

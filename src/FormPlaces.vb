@@ -62,7 +62,7 @@ Public Class FormPlaces
         f.Show()
     End Sub
 
-    Private Sub FormPlaces_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub FormPlaces_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus, MyBase.Activated
 
         ' GotFocus can arrive before Load has run, so loading is forced here.
         If Not formPlacesLoaded Then
@@ -74,7 +74,7 @@ Public Class FormPlaces
         If (FindPlace = "") Or boolFindPlace Then Exit Sub
 
         FindPlace = FindPlace.Trim
-        ' MsgBox below takes the focus, so GotFocus fires again when it closes. This flag stops
+        ' MsgBox below takes the focus, so Activated fires again when it closes. This flag stops
         ' the search from running a second time.
         boolFindPlace = True
 
@@ -123,6 +123,8 @@ Public Class FormPlaces
 
     Private Sub FormPlaces_Close(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         RemoveForm(Me)
+        ' The next instance reads the list again.
+        formPlacesLoaded = False
     End Sub
 
     Private Sub cbPlaces_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbPlaces.SelectedIndexChanged

@@ -230,9 +230,8 @@ Module [Global]
             If (writer.Read() = True) Then
                 ' The new id is one above the highest stored id, so with the seeded rows 0 and 1
                 ' the first added friend gets 2. Setting frec.Id here makes a later SaveFriend
-                ' update this row. On an empty table MAX returns NULL, and DBNull cannot be added
-                ' to 1, so this relies on at least one row existing.
-                frec.Id = writer("maxid") + 1
+                ' update this row. On an empty table MAX returns NULL and the first row gets 1.
+                frec.Id = If(IsDBNull(writer("maxid")), 0, writer("maxid")) + 1
                 ' Insert statement
                 With cmd
                     .CommandText = _
@@ -295,8 +294,8 @@ Module [Global]
             writer = cmd.ExecuteReader()
             If (writer.Read() = True) Then
                 ' Same id rule as for friends: the seeded place 1 makes the first new place 2, and
-                ' prec.Id keeps the new id so the next save updates it.
-                prec.Id = writer("maxid") + 1
+                ' prec.Id keeps the new id so the next save updates it. An empty table gives 1.
+                prec.Id = If(IsDBNull(writer("maxid")), 0, writer("maxid")) + 1
                 ' Insert statement
                 With cmd
                     .CommandText = _
@@ -340,9 +339,9 @@ Module [Global]
     ' delete current friend record
     Friend Sub DeleteFriend()
 
-        ' Ids below 1 are left alone. -1 is the unsaved "<new friend>" record, and the seeded
-        ' friend with id 0 also falls under this rule, so it is never deleted here.
-        If frec.Id < 1 Then Exit Sub
+        ' -1 is the unsaved "<new friend>" record, so there is nothing to delete. The seeded
+        ' friend with id 0 is deleted like any other.
+        If frec.Id = -1 Then Exit Sub
 
         Dim cmd As SqlCeCommand
         Dim conn As SqlCeConnection
@@ -473,9 +472,10 @@ Module [Global]
             ' load default image
             bmpCoverImage = LoadBitmapResource(img_DefaultCoverImage)
         Else
-            ' LoadBitmap shows a message and returns Nothing when the file cannot be read, so
-            ' bmpCoverImage may be Nothing afterwards.
+            ' LoadBitmap shows a message and returns Nothing when the file cannot be read; the
+            ' default image is shown then.
             bmpCoverImage = LoadBitmap(ExtCoverImage)
+            If bmpCoverImage Is Nothing Then bmpCoverImage = LoadBitmapResource(img_DefaultCoverImage)
         End If
 
 

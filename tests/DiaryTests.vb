@@ -34,6 +34,7 @@ Public Class DiaryTests
         Write(diary, #3/1/2026#, "Met Tia in town")
         Write(diary, #3/2/2026#, "Rain all day")
         Dim day As String = Picker(diary).Text
+        Picker(diary).Value = #3/1/2026#
 
         Dim search As FormSearchDiary = Open(Of FormSearchDiary)()
         search.txtSearch.Text = "rain"
@@ -41,9 +42,10 @@ Public Class DiaryTests
         Assert.Equal({day & ": Rain all day..."}, search.lbxHits.Items.Cast(Of String)().ToArray())
 
         search.lbxHits.SelectedIndex = 0
-        Assert.Equal(day, [Global].HitSearch)
         Pump()
         Assert.Same(diary, Form.ActiveForm)
+        Assert.Equal(day, Picker(diary).Text)
+        Assert.Equal("Rain all day", diary.TextBox1.Text)
     End Sub
 
 End Class
