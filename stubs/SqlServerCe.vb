@@ -15,7 +15,6 @@ Namespace System.Data.SqlServerCe
     End Class
 
     Public Class SqlCeEngine
-        Implements IDisposable
 
         Private m_connectionString As String
 
@@ -37,7 +36,7 @@ Namespace System.Data.SqlServerCe
             SqliteConnection.CreateFile(file)
         End Sub
 
-        Public Sub Dispose() Implements IDisposable.Dispose
+        Public Sub Dispose()
         End Sub
     End Class
 
