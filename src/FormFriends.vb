@@ -88,8 +88,8 @@ Partial Public Class FormFriends
 		' if friend selected in Find form, go to friend on this form
 		If FindFriend <> "" And Not boolFindFriend Then
 			FindFriend = FindFriend.Trim()
-			' Set before the search so that a GotFocus or Activated raised during it, for example when the
-			' message box closes, does not run the search again.
+			' Set before the search so that a GotFocus or Activated raised during it, for example
+			' when the message box closes, does not run the search again.
 			boolFindFriend = True
 			ln = FindFriend.Length
 			y = False
