@@ -41,7 +41,6 @@ Public Class FormSearchDiary
         HitSearch = hit.Substring(0, hit.IndexOf(": "))
         Dim frmDiary As Form = OpenForm(GetType(FormDiary))
         frmDiary.Show()
-        frmDiary.Activate()
     End Sub
 
     Private Sub FormSearchDiary_Close(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Closed

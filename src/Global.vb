@@ -777,6 +777,7 @@ Module [Global]
             ' instance.
             If (frmFound.GetType() Is typeForm) Then
                 boolfound = True
+                frmFound.Activate()
                 Exit For
 
             End If

@@ -48,4 +48,23 @@ Public Class ListTests
         Assert.Equal({"<new friend>", "Tia Maria"}, friends.cbFriends.Items.Cast(Of String)().ToArray())
     End Sub
 
+    <Fact>
+    Public Sub MenusBringAnOpenFormForward()
+        Dim diary As FormDiary = Open(Of FormDiary)()
+        Dim friends As FormFriends = Open(Of FormFriends)()
+        friends.MenuDiary.PerformClick()
+        Pump()
+        Assert.Same(diary, Form.ActiveForm)
+
+        Dim places As FormPlaces = Open(Of FormPlaces)()
+        places.MenuDiary.PerformClick()
+        Pump()
+        diary.TextBox1.Text = "par"
+        diary.TextBox1.SelectAll()
+        diary.MenuCopyToPlaces.PerformClick()
+        Pump()
+        Assert.Same(places, Form.ActiveForm)
+        Assert.Equal("Paris", places.txtPlace.Text)
+    End Sub
+
 End Class
