@@ -81,9 +81,9 @@ Public Class FormDiary
 
     Private Sub sipMain_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sipMain.EnabledChanged
         If sipMain.Enabled Then
-            ' Bottom of the text box sits one pixel into the keyboard area. For example, a form
+            ' Bottom of the text box sits one pixel into the keyboard area. For example, a client
             ' height of 268, top of 64 and keyboard height of 80 give 268 - 64 - 80 + 1 = 125.
-            TextBox1.Height = Me.Height - TextBox1.Top - sipMain.Bounds.Height + 1
+            TextBox1.Height = Me.ClientSize.Height - TextBox1.Top - sipMain.Bounds.Height + 1
         Else
             ' 176 is the designer height, so hiding the keyboard restores the original size.
             TextBox1.Height = 176

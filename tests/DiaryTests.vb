@@ -48,4 +48,14 @@ Public Class DiaryTests
         Assert.Equal("Rain all day", diary.TextBox1.Text)
     End Sub
 
+    <Fact>
+    Public Sub KeyboardPanelMakesRoomForItselfInTheDiary()
+        Dim diary As FormDiary = Open(Of FormDiary)()
+        diary.sipMain.Enabled = True
+        ' The box reaches one pixel into the panel, which fills the bottom of the client area.
+        Assert.Equal(diary.ClientSize.Height - diary.sipMain.Bounds.Height + 1, diary.TextBox1.Bottom)
+        diary.sipMain.Enabled = False
+        Assert.Equal(176, diary.TextBox1.Height)
+    End Sub
+
 End Class
