@@ -49,6 +49,21 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub SavingAnAddedFriendAgainUpdatesTheSameRow()
+        Dim friends As FormFriends = Open(Of FormFriends)()
+        friends.txtName.Text = "Nora Fielding"
+        friends.txtPhone.Text = "555-0101"
+        friends.btnSave.PerformClick()
+        friends.txtPhone.Text = "555-0202"
+        friends.btnSave.PerformClick()
+
+        Assert.Equal({"<new friend>", "Jack Daniels", "Nora Fielding", "Tia Maria"}, friends.cbFriends.Items.Cast(Of String)().ToArray())
+        friends.cbFriends.SelectedIndex = 0
+        friends.cbFriends.SelectedIndex = 2
+        Assert.Equal("555-0202", friends.txtPhone.Text)
+    End Sub
+
+    <Fact>
     Public Sub MenusBringAnOpenFormForward()
         Dim diary As FormDiary = Open(Of FormDiary)()
         Dim friends As FormFriends = Open(Of FormFriends)()
