@@ -29,7 +29,6 @@ Public MustInherit Class TestApp
     Protected Function Open(Of T As Form)() As T
         Dim f As Form = [Global].OpenForm(GetType(T))
         f.Show()
-        f.Activate()
         Pump()
         Return CType(f, T)
     End Function
