@@ -671,6 +671,7 @@ Module [Global]
 
         If thedate = "" Then
             ' nothing to save
+            conn.Close()
             Exit Sub
         Else
             ' get id if entry exists
