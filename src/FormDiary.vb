@@ -45,6 +45,7 @@ Public Class FormDiary
         ' The Graphics object and bitmaps are loaded on every paint, so they are released here
         ' each time.
         flash.Dispose()
+        img.Dispose()
         DisposeBitmap(bmpWallCover)
         DisposeBitmap(bmpTitle)
         DisposeBitmap(bmpHeart)

@@ -46,6 +46,7 @@ Partial Public Class FormFriends
         gr.DrawImage(rdraw, New Rectangle(24, 6, rdraw.Width, rdraw.Height), _
                             0, 0, rdraw.Width, rdraw.Height, GraphicsUnit.Pixel, ia)
         gr.Dispose()
+        ia.Dispose()
 
         '----- Housekeeping
         DisposeBitmap(rband)

@@ -38,6 +38,7 @@ Public Class FormPlaces
         g.DrawImage(bmBack, 0, 0)
         g.DrawImage(bm, New Rectangle(24, 6, bm.Width, bm.Height), 0, 0, bm.Width, bm.Height, GraphicsUnit.Pixel, imageatt)
         g.Dispose()
+        imageatt.Dispose()
 
         DisposeBitmap(bmBack)
         DisposeBitmap(bm)

@@ -24,6 +24,7 @@ Public Class FormSearchDiary
         g.DrawImage(bmBack, 0, 0)
         g.DrawImage(bm, New Rectangle(24, 6, bm.Width, bm.Height), 0, 0, bm.Width, bm.Height, GraphicsUnit.Pixel, imageatt)
         g.Dispose()
+        imageatt.Dispose()
 
         DisposeBitmap(bmBack)
         DisposeBitmap(bm)
