@@ -1,4 +1,3 @@
-Imports System.IO
 Imports SweetDiary
 
 Public Class DiaryTests
