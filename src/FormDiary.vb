@@ -28,9 +28,9 @@ Public Class FormDiary
     End Sub
 
     Private Sub FormDiary_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Dim bmpWallCover As Bitmap = LoadBitmapResource("ringband.bmp")
-        Dim bmpHeart As Bitmap = LoadBitmapResource("heart.gif")
-        Dim bmpTitle As Bitmap = LoadBitmapResource("lb_Diary.gif")
+        Dim bmpWallCover As Bitmap = LoadBitmapResource(img_Ringband)
+        Dim bmpHeart As Bitmap = LoadBitmapResource(img_Heart)
+        Dim bmpTitle As Bitmap = LoadBitmapResource(img_Diary)
         Dim flash As Graphics = Me.CreateGraphics()
         Dim img As New Imaging.ImageAttributes
         ' White pixels are treated as transparent, so the title and hearts show the wallpaper

@@ -34,8 +34,8 @@ Partial Public Class FormFriends
         Dim ia As System.Drawing.Imaging.ImageAttributes
 
         '----- Load graphics from embedded resources
-        rband = LoadBitmapResource("ringband.bmp")
-        rdraw = LoadBitmapResource("lb_Friends.gif")
+        rband = LoadBitmapResource(img_Ringband)
+        rdraw = LoadBitmapResource(img_Friends)
 
         '----- Draw graphics
         gr = Me.CreateGraphics

@@ -35,7 +35,7 @@ Partial Public Class FormMain
         [Global].SaveCoverImage([Global].ExtCoverImage)
 
         ' Load bitmap of the background.
-        [Global].bmpBackground = [Global].LoadBitmapResource("ringband.bmp")
+        [Global].bmpBackground = [Global].LoadBitmapResource([Global].img_Ringband)
 
     End Sub
 
@@ -46,7 +46,7 @@ Partial Public Class FormMain
         Dim g As Graphics
 
         ' Get the image of the cover.
-        bmpCover = [Global].LoadBitmapResource("cover.jpg")
+        bmpCover = [Global].LoadBitmapResource([Global].img_Cover)
 
         ' The picture from bmpCoverImage is scaled, whatever its size, into the 120 by 130 box at
         ' (65, 70) on the cover. For example, a 240 by 260 image is drawn at half size.

@@ -27,8 +27,8 @@ Public Class FormPlaces
 
     Private Sub FormPlaces_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 
-        Dim bmBack As Bitmap = LoadBitmapResource("ringband.bmp")
-        Dim bm As Bitmap = LoadBitmapResource("lb_Places.gif")
+        Dim bmBack As Bitmap = LoadBitmapResource(img_Ringband)
+        Dim bm As Bitmap = LoadBitmapResource(img_Places)
 
         Dim g As Graphics = Me.CreateGraphics()
         Dim imageatt As ImageAttributes = New ImageAttributes

@@ -13,8 +13,8 @@ Public Class FormSearchDiary
 
     Private Sub FormSearchDiary_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 
-        Dim bmBack As Bitmap = LoadBitmapResource("ringband.bmp")
-        Dim bm As Bitmap = LoadBitmapResource("lb_Search.gif")
+        Dim bmBack As Bitmap = LoadBitmapResource(img_Ringband)
+        Dim bm As Bitmap = LoadBitmapResource(img_Search)
 
         Dim g As Graphics = Me.CreateGraphics()
         Dim imageatt As ImageAttributes = New ImageAttributes
