@@ -128,7 +128,7 @@ Public Class FormDiary
         Else
             FindPlace = TextBox1.SelectedText
             TextBox1.Select(0, 0)
-            Dim frmPlaces As Form = OpenForm(GetType(Formplaces))
+            Dim frmPlaces As Form = OpenForm(GetType(FormPlaces))
             frmPlaces.Show()
         End If
     End Sub

@@ -177,7 +177,7 @@ Module [Global]
 
         Dim cmd As SqlCeCommand
         Dim conn As SqlCeConnection
-        Dim writer As SqlCeDataReader
+        Dim reader As SqlCeDataReader
 
         conn = Nothing
         conn = New SqlCeConnection(strConn)
@@ -226,12 +226,12 @@ Module [Global]
             With cmd
                 .CommandText = "SELECT MAX(friend_id) as maxid FROM friends"
             End With
-            writer = cmd.ExecuteReader()
-            If (writer.Read() = True) Then
+            reader = cmd.ExecuteReader()
+            If (reader.Read() = True) Then
                 ' The new id is one above the highest stored id, so with the seeded rows 0 and 1
                 ' the first added friend gets 2. Setting frec.Id here makes a later SaveFriend
                 ' update this row. On an empty table MAX returns NULL and the first row gets 1.
-                frec.Id = If(IsDBNull(writer("maxid")), 0, writer("maxid")) + 1
+                frec.Id = If(IsDBNull(reader("maxid")), 0, reader("maxid")) + 1
                 ' Insert statement
                 With cmd
                     .CommandText = _
@@ -263,7 +263,7 @@ Module [Global]
 
         Dim cmd As SqlCeCommand
         Dim conn As SqlCeConnection
-        Dim writer As SqlCeDataReader
+        Dim reader As SqlCeDataReader
 
         conn = Nothing
         conn = New SqlCeConnection(strConn)
@@ -291,11 +291,11 @@ Module [Global]
             With cmd
                 .CommandText = "SELECT MAX(place_id) as maxid FROM places"
             End With
-            writer = cmd.ExecuteReader()
-            If (writer.Read() = True) Then
+            reader = cmd.ExecuteReader()
+            If (reader.Read() = True) Then
                 ' Same id rule as for friends: the seeded place 1 makes the first new place 2, and
                 ' prec.Id keeps the new id so the next save updates it. An empty table gives 1.
-                prec.Id = If(IsDBNull(writer("maxid")), 0, writer("maxid")) + 1
+                prec.Id = If(IsDBNull(reader("maxid")), 0, reader("maxid")) + 1
                 ' Insert statement
                 With cmd
                     .CommandText = _
@@ -442,11 +442,11 @@ Module [Global]
         Dim fn As String = ""
         If System.IO.File.Exists(configFile) Then
             ' read config file
-            Dim key As New System.IO.StreamReader(configFile)
+            Dim fconfig As New System.IO.StreamReader(configFile)
             ' Only the first line holds the image path. A missing file gives "", and an empty file
             ' gives Nothing.
-            fn = key.ReadLine()
-            key.Close()
+            fn = fconfig.ReadLine()
+            fconfig.Close()
         End If
         ExtCoverImage = fn
         Return fn
@@ -456,13 +456,13 @@ Module [Global]
     Friend Sub SaveCoverImage(ByVal im As String)
 
         ' save cover image name to config file
-        Dim key As New System.IO.StreamWriter(configFile)
+        Dim fconfig As New System.IO.StreamWriter(configFile)
         ' The file is recreated each time, so it holds only this one path.
-        key.WriteLine(im)
+        fconfig.WriteLine(im)
 
         ' flush buffer and close file
-        key.Flush()
-        key.Close()
+        fconfig.Flush()
+        fconfig.Close()
         ' An empty name selects the embedded default image. The first start writes "" here, which
         ' also loads that default.
         ExtCoverImage = im
