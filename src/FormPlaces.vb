@@ -91,7 +91,7 @@ Public Class FormPlaces
         boolReading = True
         ' progress through the memory variables
         For j = 0 To (cbPlaces.Items.Count() - 1)
-            st = CType(cbPlaces.Items(j), String)
+            st = cbPlaces.Items(j)
             ' Matching is a case-insensitive prefix test, and the first hit wins. For example,
             ' "par" matches "Paris". The length check keeps Substring from throwing on names
             ' shorter than the search text.

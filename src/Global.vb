@@ -615,8 +615,6 @@ Module [Global]
 
 
         Catch MyCatchedErrorObject As SqlCeException
-            Dim errorControlObject As SqlCeException = _
-              MyCatchedErrorObject
             ' A failure leaves the new file in place, so the next start skips creation.
             MsgBox("Cannot create SweetDiary Datafile")
 
